@@ -18,15 +18,9 @@ Module Session
         Return dir
     End Function
 
+    ' The setup SQL runs through the screen's own DBFunctions, on the stand-in provider.
     Public Sub Exec(ByVal sql As String)
-        Using con As DbConnection = DbProviderFactories.GetFactory(DBFunctions.dsnCompType).CreateConnection()
-            con.ConnectionString = DBFunctions.dsnCompStr
-            con.Open()
-            Using cmd As DbCommand = con.CreateCommand()
-                cmd.CommandText = sql
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        DBFunctions.getdataseq(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, sql)
     End Sub
 
     Public Function Open() As OECustCont
