@@ -160,6 +160,7 @@ Public Class OECustCont
             With ShowHTMLReport
                 .WebBrowser1.DocumentText = nohtmlstr
                 .ShowDialog()
+                .Dispose()
             End With
             Exit Sub
         End If
