@@ -36,7 +36,7 @@ Public Class OECustCont
                 Return MyBase.ProcessCmdKey(msg, keyData)
         End Select
     End Function
-    Private Sub ICTranList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OECustCont_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fv As String = ""
         Dim sAppName As String = Me.GetType().Assembly.GetName().Name
         sAppName = sAppName + ".dll"
@@ -73,7 +73,7 @@ Public Class OECustCont
         dateto.Value = Format(mdateto, sDTDefaultFMT).ToString
     End Sub
 
-    Private Sub ICRepoPara01_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub OECustCont_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.Cursor = Cursors.Default
     End Sub
 
