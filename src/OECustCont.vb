@@ -18,7 +18,7 @@ Public Class OECustCont
             Case Keys.Enter
                 ' Matching is on the exact runtime type name, so a subclass with its own name
                 ' falls to Case Else and keeps the default Enter handling.
-                Select Case Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Select Case Me.ActiveControl.GetType.Name.Trim.ToUpper
                     Case "TextBox".ToUpper
                         System.Windows.Forms.SendKeys.Send("{tab}")
                         Return True
@@ -67,10 +67,10 @@ Public Class OECustCont
         datefm.CustomFormat = sDTDefaultFMT
         ' The saved text goes through sDTDefaultFMT before it reaches the picker, so it must read
         ' back as a date.
-        datefm.Value = Format(mdatefm, sDTDefaultFMT).ToString
+        datefm.Value = Format(mdatefm, sDTDefaultFMT)
         dateto.Format = DateTimePickerFormat.Custom
         dateto.CustomFormat = sDTDefaultFMT
-        dateto.Value = Format(mdateto, sDTDefaultFMT).ToString
+        dateto.Value = Format(mdateto, sDTDefaultFMT)
     End Sub
 
     Private Sub OECustCont_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
@@ -86,8 +86,8 @@ Public Class OECustCont
 
         ' Copying the picked range back to the shared values before saving lets the next opening
         ' of this screen start from the same range.
-        mdatefm = Format(datefm.Value, sDTDefaultFMT).ToString
-        mdateto = Format(dateto.Value, sDTDefaultFMT).ToString
+        mdatefm = Format(datefm.Value, sDTDefaultFMT)
+        mdateto = Format(dateto.Value, sDTDefaultFMT)
 
         ' A failed write is ignored so the query still runs.
         On Error Resume Next
