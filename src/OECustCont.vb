@@ -111,8 +111,7 @@ Public Class OECustCont
         mQuery = mQuery & "and a.prtyname is not null "
 
 
-        Dim DTa As New DataTable("RptTable")
-        DTa = DBFunctions.getdataseq(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery)
+        Dim DTa As DataTable = DBFunctions.getdataseq(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, mQuery)
 
         ' On an empty result the grid keeps whatever it showed before.
         If DTa.Rows.Count <= 0 Then
@@ -151,14 +150,12 @@ Public Class OECustCont
 
         If destout = 2 Then
             Me.Cursor = Cursors.Default
-            Dim nohtmlstr As String = ""
-
-            nohtmlstr = ConvertToHtmlFile()
+            Dim htmlstr As String = ConvertToHtmlFile()
             Me.Cursor = Cursors.Default
             Dim ShowHTMLReport As New ShowHTMLRpt
 
             With ShowHTMLReport
-                .WebBrowser1.DocumentText = nohtmlstr
+                .WebBrowser1.DocumentText = htmlstr
                 .ShowDialog()
                 .Dispose()
             End With
@@ -183,8 +180,6 @@ Public Class OECustCont
     ''' cells become &amp;nbsp so their borders still draw.
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
-        Dim htmlstr As String = ""
-
         Dim builder As New System.Text.StringBuilder
 
         builder.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
@@ -205,10 +200,7 @@ Public Class OECustCont
         builder.Append("<center><h3>Address Book</center></h3>")
         builder.Append("<br />")
 
-        Dim header As String = ""
-        header = "ROWID,PRTYNAME,TELNO,ADDRESS"
-        Dim rightalign As String = ""
-        rightalign = "ROWID"
+        Dim rightalign As String = "ROWID"
 
         builder.Append("<p class='ex1'>")
 
@@ -267,7 +259,6 @@ Public Class OECustCont
         builder.Append("</html>")
 
         '--result in html--  
-        htmlstr = builder.ToString()
-        Return (htmlstr)
+        Return builder.ToString()
     End Function
 End Class
