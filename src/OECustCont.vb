@@ -1,5 +1,5 @@
 Public Class OECustCont
-    Dim misErrors As VariantType
+    Dim misErrors As Integer
 
     Dim mQuery As String
 
